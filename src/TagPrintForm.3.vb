@@ -207,7 +207,6 @@ Partial Public Class TagPrintForm
                 If BtnClearCondition.Visible = True Then btn03_Click(eventSender, Nothing)
 
             Case System.Windows.Forms.Keys.F4 'F4キー
-                ' F4 calls CallLayoutUtilty directly rather than going through btn04_Click.
                 If btn04.Visible = True Then CallLayoutUtilty()
 
             Case System.Windows.Forms.Keys.F5 'F5キー
@@ -296,6 +295,8 @@ Partial Public Class TagPrintForm
     End Sub
 
     Private Sub btn04_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btn04.Click
+
+        CallLayoutUtilty()
 
     End Sub
 

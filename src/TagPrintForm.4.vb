@@ -328,10 +328,64 @@ Partial Public Class TagPrintForm
 #Region "印刷処理"
     Public Sub PrintExecute(Optional ByVal blnTestPrint As Boolean = False)
 
-        ' Only the data-file path exists here; without gblnASP this does nothing.
+        ' With gblnASP a data file is made; otherwise only the DR300 has print code.
         If gblnASP Then
             Call CreateExecute()
             Return
+        End If
+
+        If cboPrinter.Text = "DR300" Then
+            Call DR300Execute(blnTestPrint)
+        End If
+
+    End Sub
+#End Region
+
+#Region "印刷処理（DR300）"
+    ''' <summary>
+    ''' Prints each selected row on the DR300 through one LabelPrinter made on the chosen layout,
+    ''' with the row's copies, and marks the printed rows complete.
+    ''' </summary>
+    Private Sub DR300Execute(ByVal blnTestPrint As Boolean)
+
+        Dim DR300 As LabelPrinter
+        Dim bytSend() As Byte = Nothing
+        Dim strMessage As String = ""
+
+        If CheckPrint(False, blnTestPrint) = False Then  '印刷中止の場合
+            Exit Sub
+        End If
+
+        MLmeControl.LayoutFile = Application.StartupPath & C_DIR_LABEL & "\" & Trim(cboLayout.SelectedItem.ToString)
+        DR300 = New LabelPrinter(MLmeControl)
+        DR300.gblnNotKanma = gblnNotKanma
+
+        If DR300.PortOpen(mudtDR300.XmlPort, CInt(Val(mudtDR300.XmlBaudRate)), CInt(Val(mudtDR300.XmlTimeOut))) <> 0 Then
+            Exit Sub
+        End If
+
+        If DR300.Set_FieldParam() = 0 Then
+            strMessage = "印字項目の設定ファイル(" & C_DR300_FIELD & ")が在りません。 処理を中止します。"
+        Else
+            For intColpos As Integer = 0 To dgvTAG.RowCount - 1
+                If dgvTAG.Rows(intColpos).Selected = True Then
+                    If DR300.Set_MediaParam(bytSend) = False Then
+                        strMessage = "用紙の設定ファイル(" & C_DR300_MEDIA & ")が在りません。 処理を中止します。"
+                        Exit For
+                    End If
+                    If DR300.Set_FieldParamData(dgvTAG.Rows(intColpos).Cells, bytSend) <> 0 Then
+                        strMessage = (intColpos + 1).ToString & "行目のタグデータの作成に失敗しました。 処理を中止します。"
+                        Exit For
+                    End If
+                    If DR300.Print(bytSend, CInt(dgvTAG.Rows(intColpos).Cells("MAISUU").Value)) <> 0 Then Exit For
+                    dgvTAG.Rows(intColpos).Cells("Complete").Value = True
+                End If
+            Next
+        End If
+        DR300.PortClose()
+
+        If strMessage <> "" Then
+            MessageBox.Show(strMessage, "確認", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
 
     End Sub
@@ -570,7 +624,11 @@ Partial Public Class TagPrintForm
 
         Dim strPath As String = Application.StartupPath & "\Label\LKanri.exe"
 
-        If My.Computer.FileSystem.FileExists(strPath) Then
+        If cboPrinter.Text = "DR300" Then
+            Dim frm As New frmDR300(MLmeControl)
+            SetLayoutFiles(Application.StartupPath & C_DIR_LABEL, frm.cboLayout)
+            frm.ShowDialog()
+        ElseIf My.Computer.FileSystem.FileExists(strPath) Then
             ' Wait is True, so this form stays blocked until LKanri.exe exits.
             Call Shell(strPath, AppWinStyle.NormalFocus, True)
         Else

@@ -136,6 +136,7 @@ Partial Class TagPrintForm
         Me.Label3 = New System.Windows.Forms.Label
         Me.btnComplete = New System.Windows.Forms.Button
         Me.tmrAutoManual = New System.Windows.Forms.Timer(Me.components)
+        Me.MLmeControl = New AxMLMECONTROLLib.AxMLmeControl
         CType(Me.dgvTAG, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.cntPanel1.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
@@ -1506,6 +1507,8 @@ Partial Class TagPrintForm
         Me.Controls.Add(Me.dgvTAG)
         Me.Controls.Add(Me.lbl処理区分)
         Me.Controls.Add(Me.CntHP)
+        Me.MLmeControl.Visible = False
+        Me.Controls.Add(Me.MLmeControl)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
         Me.KeyPreview = True
         Me.Name = "frmDRAMEMEX"

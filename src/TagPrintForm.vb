@@ -41,6 +41,7 @@ Partial Public Class TagPrintForm
     ''' the other controls directly. It also blocks input while it runs.
     ''' </summary>
     Friend WithEvents tmrAutoManual As System.Windows.Forms.Timer
+    Friend WithEvents MLmeControl As AxMLMECONTROLLib.AxMLmeControl
     Friend WithEvents MAISUU As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents HINBAN As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents S_DATE As System.Windows.Forms.DataGridViewTextBoxColumn

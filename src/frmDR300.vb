@@ -97,14 +97,14 @@ Public Class frmDR300
         ' and every value ends with a tab.
         For y As Integer = 0 To dgvItemInfo.RowCount - 2
             For x As Integer = 1 To dgvItemInfo.ColumnCount - 1
-                strText = strText & dgvItemInfo.Rows(y).Cells(x).Value.ToString & vbTab
+                strText = strText & dgvItemInfo.Rows(y).Cells(x).Value & vbTab
             Next
             strText = strText & vbCrLf
         Next
         ' The settings files share the layout's path with "mllay" replaced. For example, X.mllay
         ' pairs with X.DR300Field and X.DR300Media.
         strFname = Replace(strStartupPath, "mllay", "DR300Field")
-        My.Computer.FileSystem.WriteAllText(strFname, strText, False)
+        My.Computer.FileSystem.WriteAllText(strFname, strText, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
 
         strText = ""
         ' Exactly fifteen lines are written, txtMedia_00 to txtMedia_14. Loading reads them back
@@ -143,7 +143,7 @@ Public Class frmDR300
         '-------------------------------------------------------------------------
         strFname = Replace(strStartupPath, "mllay", "DR300Field")
         If My.Computer.FileSystem.FileExists(strFname) Then
-            Dim strContents As String = My.Computer.FileSystem.ReadAllText(strFname)
+            Dim strContents As String = My.Computer.FileSystem.ReadAllText(strFname, System.Text.Encoding.GetEncoding("Shift_JIS"))
             Dim astr() As String = Split(strContents, vbCrLf)
             '全てクリア
             dgvItemInfo.Rows.Clear()

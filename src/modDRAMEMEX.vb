@@ -632,10 +632,10 @@ Module modDRAMEMEX
 
         If gblnSizeNameType Then
             strSQL = strSQL & " group by SSIZE"
-            strSQL = strSQL & " order by nvl(SSIZE, ' ')"
+            strSQL = strSQL & " order by SSIZE"
         Else
             strSQL = strSQL & " group by SIZENO"
-            strSQL = strSQL & " order by nvl(SIZENO,  0)"
+            strSQL = strSQL & " order by SIZENO"
         End If
 
         Try
