@@ -30,8 +30,8 @@ Public Class frmDR300
         '全てクリア
         dgvItemInfo.Rows.Clear()
 
-        ' The grid keeps its row for new entries, so the last layout item shares that row.
-        dgvItemInfo.RowCount = DR300.glstItemForm.Count
+        ' The grid keeps its row for new entries after the layout items.
+        dgvItemInfo.RowCount = DR300.glstItemForm.Count + 1
 
         Dim i As Integer
         For i = 0 To DR300.glstItemForm.Count - 1
