@@ -254,9 +254,11 @@ Namespace clsTAGTR
         Public mintGYO As Integer
         Public mintMGYO As Integer
 
-        ''' <summary>Runs the query into the table; the row count, -1 on error.</summary>
-        Public Function FncSQL_DataTable_EXEC(ByVal strSQL As String, ByVal dtb As DataTable) As Integer
-            If Not fncFill(mcnnMate, dtb, strSQL) Then Return -1
+        ''' <summary>Runs the query into a new table handed back in dtb, so that a grid bound to it shows the rows; the row count, -1 on error.</summary>
+        Public Function FncSQL_DataTable_EXEC(ByVal strSQL As String, ByRef dtb As DataTable) As Integer
+            Dim dtbNew As DataTable = fncQuery(mcnnMate, strSQL)
+            If dtbNew Is Nothing Then Return -1
+            dtb = dtbNew
             Return dtb.Rows.Count
         End Function
 

@@ -39,7 +39,7 @@ Public Class LayoutTests
         Try
             frm.btn04.PerformClick()
             Assert.AreEqual({"アプリケーション LKanri.exe がありません"}, Messages)
-            File.Copy(Path.Combine(Dir, "..", "..", "..", "..", "..", "stubs", "LKanri", "bin", "Release", "net48", "LKanri.exe"), Path.Combine(LabelDir, "LKanri.exe"))
+            File.Copy(Path.Combine(Root, "stubs", "LKanri", "bin", "Release", "net48", "LKanri.exe"), Path.Combine(LabelDir, "LKanri.exe"))
             frm.btn04.PerformClick()
             Assert.AreEqual(1, Messages.Count)
         Finally

@@ -11,8 +11,10 @@ Public Module TestEnv
     Public ReadOnly LabelDir As String = Path.Combine(Dir, "Label")
     Public ReadOnly ConnStr As String = "Host=" & If(Environment.GetEnvironmentVariable("PGHOST"), "localhost") &
         ";Port=" & If(Environment.GetEnvironmentVariable("PGPORT"), "54329") & ";Username=postgres;Pooling=false;Database=labelprinter_test"
-    Private ReadOnly CommonIni As String = File.ReadAllText(Path.Combine(Dir, "Ini", "共通設定.xml"))
-    Private ReadOnly MyIni As String = File.ReadAllText(Path.Combine(Dir, "Ini", "DRAMEMEX_タグ印刷.xml"))
+    ''' <summary>The project's root, above tests/LabelPrinterApp.Tests/bin/Release/net48.</summary>
+    Public ReadOnly Root As String = Path.GetFullPath(Path.Combine(Dir, "..", "..", "..", "..", ".."))
+    Private ReadOnly CommonIni As String = File.ReadAllText(Path.Combine(Root, "src", "Ini", "共通設定.xml"))
+    Private ReadOnly MyIni As String = File.ReadAllText(Path.Combine(Root, "src", "Ini", "DRAMEMEX_タグ印刷.xml"))
 
     ''' <summary>What each message box said, in order.</summary>
     Public Messages As New List(Of String)
@@ -20,19 +22,21 @@ Public Module TestEnv
     Public Answers As New Queue(Of DialogResult)
     ''' <summary>What to do with the next other modal dialogs, in order.</summary>
     Public DialogActions As New Queue(Of Action(Of Form))
+    Private Answered As New HashSet(Of Form)
     Private WithEvents tmrDialogs As New Timer With {.Interval = 50}
 
     Private Sub tmrDialogs_Tick(sender As Object, e As EventArgs) Handles tmrDialogs.Tick
+        Answered.RemoveWhere(Function(f) Not f.Visible)
         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
-            If Not frm.Modal OrElse Not frm.Visible OrElse frm.Tag IsNot Nothing Then Continue For
+            If Not frm.Modal OrElse Not frm.Visible OrElse Not Answered.Add(frm) Then Continue For
             If frm.GetType.Name = "MessageBoxForm" Then
-                frm.Tag = "answered"
                 Messages.Add(CStr(frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)))
                 Dim ans As DialogResult = If(Answers.Count > 0, Answers.Dequeue, DialogResult.OK)
                 If ans = DialogResult.OK AndAlso Not frm.Controls.OfType(Of Button).Any(Function(b) b.DialogResult = DialogResult.OK) Then ans = DialogResult.Yes
                 frm.DialogResult = ans
-            ElseIf DialogActions.Count > 0 Then
-                frm.Tag = "answered"
+            ElseIf DialogActions.Count = 0 Then
+                Answered.Remove(frm)
+            Else
                 DialogActions.Dequeue()(frm)
             End If
         Next

@@ -6,12 +6,14 @@ Imports NUnit.Framework.Internal
 Module TestMain
     Private Class Listener
         Implements ITestListener
+        Public ReadOnly Out As IO.TextWriter = Console.Out
         Public Sub TestStarted(test As ITest) Implements ITestListener.TestStarted
         End Sub
         Public Sub TestFinished(result As ITestResult) Implements ITestListener.TestFinished
+            If Not result.HasChildren Then Out.WriteLine(result.ResultState.Status.ToString.ToUpper & " " & result.FullName)
         End Sub
         Public Sub TestOutput(output As TestOutput) Implements ITestListener.TestOutput
-            Console.Write(output.Text)
+            Out.Write(output.Text)
         End Sub
         Public Sub SendMessage(message As TestMessage) Implements ITestListener.SendMessage
         End Sub
