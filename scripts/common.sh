@@ -49,7 +49,8 @@ start_dr300() {
     export DR300_TTY=${DR300_TTY:-/tmp/labelprinter-dr300} DR300_OUT=${DR300_OUT:-/tmp/labelprinter-dr300.bin}
     gcc -shared -fPIC -O2 -o /tmp/labelprinter-ptyserial.so stubs/dr300/ptyserial.c -ldl
     export DR300_PRELOAD=/tmp/labelprinter-ptyserial.so
-    if [ ! -e "$DR300_TTY" ]; then
+    if ! pgrep -f "PTY,link=$DR300_TTY" >/dev/null; then
+        rm -f "$DR300_TTY"
         socat -u PTY,link=$DR300_TTY,raw,echo=0 OPEN:$DR300_OUT,creat,append >/dev/null 2>&1 &
         for i in $(seq 50); do [ -e "$DR300_TTY" ] && break; sleep 0.1; done
     fi
