@@ -13,6 +13,7 @@ install_deps() {
     command -v xvfb-run >/dev/null || need="$need xvfb xauth"
     command -v socat >/dev/null || need="$need socat"
     command -v gcc >/dev/null || need="$need gcc libc6-dev"
+    command -v pgrep >/dev/null || need="$need procps"
     [ -x $PGBIN/initdb ] || need="$need postgresql-15"
     if [ -n "$need" ]; then
         apt-get update -qq
