@@ -2,11 +2,19 @@ Imports clsCommDB.modDB
 
 ' The shop masters. Each reads its table through mcnnMate by the keys its caller sets.
 
+Namespace clsCommDB
+    ''' <summary>What every master holds: the connection and the common object the program hands it.</summary>
+    Public MustInherit Class mclsMaster
+        Public mcnnMate As DbConnection
+        Public mobjcommDB As mclsCommDB
+    End Class
+End Namespace
+
 Namespace clsTANTO
     ''' <summary>Staff (TANTO).</summary>
     Public Class mclsTANTO
-        Public mcnnMate As DbConnection
-        Public mobjcommDB As clsCommDB.mclsCommDB
+        Inherits clsCommDB.mclsMaster
+
         Public mintKAISYA As Integer
         Public mlngCD As Long
         Public mstrTANTO_Name As String = ""
@@ -28,8 +36,8 @@ End Namespace
 Namespace clsTENPO
     ''' <summary>Stores (TENPO).</summary>
     Public Class mclsTENPO
-        Public mcnnMate As DbConnection
-        Public mobjcommDB As clsCommDB.mclsCommDB
+        Inherits clsCommDB.mclsMaster
+
         Public mintKAISYA As Integer
 
         ''' <summary>Fills the code and name table with the company's stores in code order.</summary>
@@ -42,8 +50,8 @@ End Namespace
 Namespace clsMAKER
     ''' <summary>Brands (MAKER).</summary>
     Public Class mclsMAKER
-        Public mcnnMate As DbConnection
-        Public mobjcommDB As clsCommDB.mclsCommDB
+        Inherits clsCommDB.mclsMaster
+
         Public mintKaisya As Integer
 
         ''' <summary>Fills the code and name table with the company's brands in code order.</summary>
@@ -56,16 +64,15 @@ End Namespace
 Namespace clsSIIRE
     ''' <summary>Suppliers (SIIRE); the program reads them with its own SQL.</summary>
     Public Class mclsSIIRE
-        Public mcnnMate As DbConnection
-        Public mobjcommDB As clsCommDB.mclsCommDB
+        Inherits clsCommDB.mclsMaster
     End Class
 End Namespace
 
 Namespace clsSYOHN
     ''' <summary>Items (SYOHN); the program reads them with its own SQL.</summary>
     Public Class mclsSYOHN
-        Public mcnnMate As DbConnection
-        Public mobjcommDB As clsCommDB.mclsCommDB
+        Inherits clsCommDB.mclsMaster
+
         Public mintSyohnTenpoLock As Integer
     End Class
 End Namespace
@@ -73,14 +80,14 @@ End Namespace
 Namespace clsBUMON
     ''' <summary>Departments (BUMON).</summary>
     Public Class mclsBUMON
+        Inherits clsCommDB.mclsMaster
+
         Public Structure Data
             Public mintKAISYA As Integer
             Public mintCD As Integer
             Public mintTAXNO As Integer
         End Structure
 
-        Public mcnnMate As DbConnection
-        Public mobjcommDB As clsCommDB.mclsCommDB
         Public mudtBUMON(0) As Data
 
         ''' <summary>True when the department keyed in mudtBUMON(0) is found, with its tax class.</summary>
@@ -96,6 +103,8 @@ End Namespace
 Namespace clsSNAME
     ''' <summary>Names and parameters (SNAME), keyed by company, main and sub code.</summary>
     Public Class mclsSNAME
+        Inherits clsCommDB.mclsMaster
+
         Public Structure Data
             Public mintKAISYA As Integer
             Public mintMAIN As Integer
@@ -105,8 +114,6 @@ Namespace clsSNAME
             Public mstrNM As String
         End Structure
 
-        Public mcnnMate As DbConnection
-        Public mobjcommDB As clsCommDB.mclsCommDB
         Public mudtSNAME(0) As Data
         Public mintKaisya As Integer
         Public mintMain As Integer
@@ -180,6 +187,8 @@ End Namespace
 Namespace clsTAXMF
     ''' <summary>Tax classes (TAXMF): rate RITU1 before the change date ZDATE, RITU2 from it.</summary>
     Public Class mclsTAXMF
+        Inherits clsCommDB.mclsMaster
+
         Public Structure Data
             Public mintCD As Integer
             Public mintZDATE As Integer
@@ -187,8 +196,6 @@ Namespace clsTAXMF
             Public mdecRITU2 As Decimal
         End Structure
 
-        Public mcnnMate As DbConnection
-        Public mobjcommDB As clsCommDB.mclsCommDB
         Public mudtTAXMF(0) As Data
         Public mintKAISYA As Integer
         Public mintCD As Integer
@@ -212,14 +219,14 @@ End Namespace
 Namespace clsSYSTM
     ''' <summary>System settings (SYSTM), one row a company.</summary>
     Public Class mclsSYSTM
+        Inherits clsCommDB.mclsMaster
+
         Public Structure Data
             Public mintKAISYA As Integer
             ''' <summary>Rounding: 0 truncate, 1 round half up, 2 round up.</summary>
             Public mintHASU As Integer
         End Structure
 
-        Public mcnnMate As DbConnection
-        Public mobjcommDB As clsCommDB.mclsCommDB
         Public mudtSYSTM(0) As Data
 
         Public Sub subシステム_Clear_All()
@@ -239,8 +246,8 @@ End Namespace
 Namespace clsTAGTR
     ''' <summary>Tag issue rows (TAGTR).</summary>
     Public Class mclsTAGTR
-        Public mcnnMate As DbConnection
-        Public mobjcommDB As clsCommDB.mclsCommDB
+        Inherits clsCommDB.mclsMaster
+
         Public mintKAISYA As Integer
         Public mintTNMTNO As Integer
         Public mstrPGMID As String = ""
