@@ -9,10 +9,15 @@ Public Class CompleteAspTests
 
     <SetUp>
     Public Sub SetUp()
-        Reset()
+        AddRows()
+        frm = Nothing
+    End Sub
+
+    ''' <summary>A fresh database with two unissued rows, the first of 3 copies.</summary>
+    Private Sub AddRows(Optional ByVal strCommonChange As String = "")
+        Reset(strCommonChange)
         AddTag(1, "KOSU", 3)
         AddTag(2)
-        frm = Nothing
     End Sub
 
     <TearDown>
@@ -36,15 +41,9 @@ Public Class CompleteAspTests
 
     <Test>
     Public Sub F1RecordsTheCompletedRowsAndClosesWritingTheStaffBack()
-        Reset("Xml担当者=0")
-        AddTag(1, "KOSU", 3)
-        AddTag(2)
+        AddRows("Xml担当者=0")
         Exec("UPDATE TANTO SET TLEVEL = 4")
-        DialogActions.Enqueue(Sub(dlg As Form)
-                                  Dim dgv As DataGridView = dlg.Controls.OfType(Of DataGridView).Single
-                                  dgv.CurrentCell = dgv.Rows(0).Cells(0)
-                                  dlg.AcceptButton.PerformClick()
-                              End Sub)
+        ChooseInLookup(1)
         SearchAndCompleteFirstRow()
         Answers.Enqueue(DialogResult.Yes)
         Press(frm, Keys.F1)
@@ -79,10 +78,8 @@ Public Class CompleteAspTests
 
     Private Function StartAsp(Optional ByVal strCommonChange As String = "", Optional ByVal strSQL As String = "SELECT 0",
                               Optional ByVal ansConfirm As DialogResult = DialogResult.Yes) As String()
-        Reset("XmlSYS_TYPE=1;" & strCommonChange)
+        AddRows("XmlSYS_TYPE=1;" & strCommonChange)
         Answers.Enqueue(ansConfirm)
-        AddTag(1, "KOSU", 3)
-        AddTag(2)
         Exec(strSQL)
         Directory.CreateDirectory(ClientDir)
         File.Delete(DatFile)

@@ -22,14 +22,6 @@ Public Class MainWindowTests
         If frm IsNot Nothing Then frm.Close()
     End Sub
 
-    Private Sub ChooseInLookup(ByVal lngCD As Long)
-        DialogActions.Enqueue(Sub(dlg As Form)
-                                  Dim dgv As DataGridView = dlg.Controls.OfType(Of DataGridView).Single
-                                  dgv.CurrentCell = dgv.Rows.Cast(Of DataGridViewRow).Single(Function(r) CLng(r.Cells("CD").Value) = lngCD).Cells(0)
-                                  dlg.AcceptButton.PerformClick()
-                              End Sub)
-    End Sub
-
     Private Sub EnterPassword(ByVal strPass As String)
         DialogActions.Enqueue(Sub(dlg As Form)
                                   dlg.Controls.OfType(Of TextBox).Single.Text = strPass
@@ -37,26 +29,15 @@ Public Class MainWindowTests
                               End Sub)
     End Sub
 
-    Private Sub WriteMyIni(ByVal ParamArray pairs() As String)
-        Dim strIni As String = Path.Combine(Dir, "Ini", "DRAMEMEX_タグ印刷.xml")
-        Dim strText As String = File.ReadAllText(strIni)
-        For i As Integer = 0 To pairs.Length - 1 Step 2
-            strText = Text.RegularExpressions.Regex.Replace(strText, "<" & pairs(i) & ">.*</" & pairs(i) & ">", "<" & pairs(i) & ">" & pairs(i + 1) & "</" & pairs(i) & ">")
-        Next
-        File.WriteAllText(strIni, strText, Text.Encoding.GetEncoding("Shift_JIS"))
-    End Sub
-
     <Test>
     Public Sub UnknownStaffIsChosenInTheLookupAndCheckedWithItsPassword()
         Reset("Xml担当者=9")
         Exec("INSERT INTO TANTO (KAISYA, CD, NM, PASSWORD) VALUES (1, 2, '山田', 1234)")
         Dim lstHeader As New List(Of String)
-        DialogActions.Enqueue(Sub(dlg As Form)
-                                  lstHeader.Add(Application.OpenForms.OfType(Of TagPrintForm).Single.CntHP.mcntHP_NAME(9))
-                                  lstHeader.Add(dlg.Controls.OfType(Of DataGridView).Single.RowCount.ToString)
-                                  DialogActions.Dequeue()(dlg)
-                              End Sub)
-        ChooseInLookup(2)
+        ChooseInLookup(2, Sub(dlg As Form)
+                              lstHeader.Add(Application.OpenForms.OfType(Of TagPrintForm).Single.CntHP.mcntHP_NAME(9))
+                              lstHeader.Add(dlg.Controls.OfType(Of DataGridView).Single.RowCount.ToString)
+                          End Sub)
         EnterPassword("1111")
         ChooseInLookup(2)
         EnterPassword("1234")

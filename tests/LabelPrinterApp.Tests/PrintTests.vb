@@ -45,17 +45,22 @@ Public Class PrintTests
             ESC & "Q" & intCopies.ToString("0000") & ESC & "Z" & ChrW(3)
     End Function
 
+    ''' <summary>Searches, selects every row and prints with F12; what the printer side received.</summary>
+    Private Function PrintAllRows(ByVal frm As TagPrintForm, ByVal strExpected As String) As String
+        Press(frm, Keys.F11)
+        Press(frm, Keys.F5)
+        Dim lngStart As Long = ReceivedSize()
+        Press(frm, Keys.F12)
+        Return WaitReceived(lngStart, strExpected.Length)
+    End Function
+
     <Test>
     Public Sub F12PrintsEachSelectedRowWithItsCopiesAndCompletesIt()
         Dim frm As TagPrintForm = StartForm()
         Try
             Assert.AreEqual("DR300", frm.cboPrinter.Text)
-            Press(frm, Keys.F11)
-            Press(frm, Keys.F5)
-            Dim lngStart As Long = ReceivedSize()
             Dim strExpected As String = Tag("\1,980", 2) & Tag("\21,000", 1)
-            Press(frm, Keys.F12)
-            Assert.AreEqual(strExpected, WaitReceived(lngStart, strExpected.Length))
+            Assert.AreEqual(strExpected, PrintAllRows(frm, strExpected))
             Assert.IsEmpty(Messages)
             For Each row As DataGridViewRow In frm.dgvTAG.Rows
                 Assert.AreEqual(True, CBool(row.Cells("Complete").Value))
@@ -67,16 +72,11 @@ Public Class PrintTests
 
     <Test>
     Public Sub PricesGoWithoutCommasWhenTheSettingsSaySo()
-        Dim strIni As String = Path.Combine(Dir, "Ini", "DRAMEMEX_タグ印刷.xml")
-        File.WriteAllText(strIni, File.ReadAllText(strIni).Replace("<XmlPriceKanma>0<", "<XmlPriceKanma>1<"))
+        WriteMyIni("XmlPriceKanma", "1")
         Dim frm As TagPrintForm = StartForm()
         Try
-            Press(frm, Keys.F11)
-            Press(frm, Keys.F5)
-            Dim lngStart As Long = ReceivedSize()
             Dim strExpected As String = Tag("\1980", 2) & Tag("\21000", 1)
-            Press(frm, Keys.F12)
-            Assert.AreEqual(strExpected, WaitReceived(lngStart, strExpected.Length))
+            Assert.AreEqual(strExpected, PrintAllRows(frm, strExpected))
         Finally
             frm.Close()
         End Try

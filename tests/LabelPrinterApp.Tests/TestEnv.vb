@@ -43,7 +43,7 @@ Public Module TestEnv
     End Sub
 
     ''' <summary>A fresh database and settings files, and the program's globals as at start.</summary>
-    Public Sub Reset(Optional ByVal strCommonChange As String = "", Optional ByVal strMyIni As String = Nothing)
+    Public Sub Reset(Optional ByVal strCommonChange As String = "")
         Using cnn As New NpgsqlConnection(ConnStr.Replace("labelprinter_test", "postgres"))
             cnn.Open()
             Using cmd As New NpgsqlCommand("DROP DATABASE IF EXISTS labelprinter_test WITH (FORCE)", cnn)
@@ -53,14 +53,12 @@ Public Module TestEnv
             End Using
         End Using
         Exec(File.ReadAllText(Path.Combine(Dir, "Sql", "LabelPrinter.sql")))
-        Dim strIni As String = System.Text.RegularExpressions.Regex.Replace(CommonIni, "<Xmlオラクル>.*</Xmlオラクル>", "<Xmlオラクル>" & ConnStr & "</Xmlオラクル>")
-        strIni = strIni.Replace("<Xml実行チェック>True<", "<Xml実行チェック>False<")
+        Dim lstPairs As New List(Of String) From {"Xmlオラクル", ConnStr, "Xml実行チェック", "False"}
         For Each strPair As String In strCommonChange.Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
-            Dim kv() As String = strPair.Split("="c)
-            strIni = System.Text.RegularExpressions.Regex.Replace(strIni, "<" & kv(0) & ">.*</" & kv(0) & ">|<" & kv(0) & " />", "<" & kv(0) & ">" & kv(1) & "</" & kv(0) & ">")
+            lstPairs.AddRange(strPair.Split("="c))
         Next
-        File.WriteAllText(Path.Combine(Dir, "Ini", "共通設定.xml"), strIni)
-        File.WriteAllText(Path.Combine(Dir, "Ini", "DRAMEMEX_タグ印刷.xml"), If(strMyIni, MyIni), System.Text.Encoding.GetEncoding("Shift_JIS"))
+        File.WriteAllText(Path.Combine(Dir, "Ini", "共通設定.xml"), SetElements(CommonIni, lstPairs.ToArray))
+        File.WriteAllText(Path.Combine(Dir, "Ini", "DRAMEMEX_タグ印刷.xml"), MyIni, System.Text.Encoding.GetEncoding("Shift_JIS"))
         If Directory.Exists(LabelDir) Then Directory.Delete(LabelDir, True)
         Directory.CreateDirectory(LabelDir)
         Messages.Clear()
@@ -71,6 +69,31 @@ Public Module TestEnv
         gblnNotKanma = False
         gblnSizeALL = False
         gdtbPrint = Nothing
+    End Sub
+
+    ''' <summary>The XML text with the elements named in the name, value pairs set to those values.</summary>
+    Private Function SetElements(ByVal strXml As String, ByVal pairs() As String) As String
+        For i As Integer = 0 To pairs.Length - 1 Step 2
+            strXml = Text.RegularExpressions.Regex.Replace(strXml, "<" & pairs(i) & ">.*</" & pairs(i) & ">|<" & pairs(i) & " />",
+                                                           "<" & pairs(i) & ">" & pairs(i + 1) & "</" & pairs(i) & ">")
+        Next
+        Return strXml
+    End Function
+
+    ''' <summary>Sets options of the program's own settings file, as name, value pairs.</summary>
+    Public Sub WriteMyIni(ByVal ParamArray pairs() As String)
+        Dim strIni As String = Path.Combine(Dir, "Ini", "DRAMEMEX_タグ印刷.xml")
+        File.WriteAllText(strIni, SetElements(File.ReadAllText(strIni), pairs), Text.Encoding.GetEncoding("Shift_JIS"))
+    End Sub
+
+    ''' <summary>Chooses code lngCD in the next master lookup dialog, after actFirst has looked at it.</summary>
+    Public Sub ChooseInLookup(ByVal lngCD As Long, Optional ByVal actFirst As Action(Of Form) = Nothing)
+        DialogActions.Enqueue(Sub(dlg As Form)
+                                  If actFirst IsNot Nothing Then actFirst(dlg)
+                                  Dim dgv As DataGridView = dlg.Controls.OfType(Of DataGridView).Single
+                                  dgv.CurrentCell = dgv.Rows.Cast(Of DataGridViewRow).Single(Function(r) CLng(r.Cells("CD").Value) = lngCD).Cells(0)
+                                  dlg.AcceptButton.PerformClick()
+                              End Sub)
     End Sub
 
     ''' <summary>Runs SQL on the test database with values as parameters @p0, @p1, ...</summary>
