@@ -19,7 +19,6 @@ Namespace cntHaedPanel
 
         ' Shows the current texts, each label placed after the one before it.
         Public Sub mcntHP_Disp()
-            If mlblNAME(0) Is Nothing Then mcntHP_Init()
             Dim intLeft As Integer = 8
             For i As Integer = 0 To 9
                 If i = 3 Then intLeft = 8

@@ -51,6 +51,7 @@ Namespace clsCommDB
         End Class
 
         Public Const C_INI_FILE As String = "共通設定.xml"
+        Private Shared ReadOnly mIniSerializer As New Xml.Serialization.XmlSerializer(GetType(XmlIni))
 
         Public Xml初期設定 As New XmlIni
         Public gintSYS_TYPE As Integer
@@ -69,7 +70,7 @@ Namespace clsCommDB
         Public Function pfc共通開始(ByVal frm As Form) As Boolean
             Try
                 Using rdr As New IO.StreamReader(IniFile)
-                    Xml初期設定 = CType(New Xml.Serialization.XmlSerializer(GetType(XmlIni)).Deserialize(rdr), XmlIni)
+                    Xml初期設定 = CType(mIniSerializer.Deserialize(rdr), XmlIni)
                 End Using
                 gintSYS_TYPE = CInt(Val(Xml初期設定.XmlSYS_TYPE))
                 Return True
@@ -81,7 +82,7 @@ Namespace clsCommDB
         ''' <summary>Writes the common settings back.</summary>
         Public Sub psb共通終了()
             Using wtr As New IO.StreamWriter(IniFile, False)
-                Call New Xml.Serialization.XmlSerializer(GetType(XmlIni)).Serialize(wtr, Xml初期設定)
+                mIniSerializer.Serialize(wtr, Xml初期設定)
             End Using
         End Sub
 
