@@ -632,10 +632,10 @@ Module modDRAMEMEX
 
         If gblnSizeNameType Then
             strSQL = strSQL & " group by SSIZE"
-            strSQL = strSQL & " order by SSIZE"
+            strSQL = strSQL & " order by nvl(SSIZE, ' ')"
         Else
             strSQL = strSQL & " group by SIZENO"
-            strSQL = strSQL & " order by SIZENO"
+            strSQL = strSQL & " order by nvl(SIZENO,  0)"
         End If
 
         Try

@@ -87,6 +87,10 @@ CREATE TABLE TAGTR (
     PRIMARY KEY (KAISYA, S_DATE, TENPO, DENPNO, KUBN, SIIRE, DENP, SEQ, GYO, MGYO)
 );
 
+-- Oracle's NVL, which given queries call: the first value, or the second where it is null.
+CREATE FUNCTION nvl(a anycompatible, b anycompatible) RETURNS anycompatible
+    LANGUAGE sql IMMUTABLE AS 'SELECT COALESCE(a, b)';
+
 -- The second-row JAN header (VALUE2, two digits) and one staff member of company 1.
 INSERT INTO SNAME (KAISYA, MAIN, SUB, NM, VALUE1, VALUE2) VALUES (1, 999, 48, 'JANヘッダ', 20, 21);
 INSERT INTO TANTO (KAISYA, CD, NM) VALUES (1, 1, '担当者');

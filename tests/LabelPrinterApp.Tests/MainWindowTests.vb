@@ -13,7 +13,7 @@ Public Class MainWindowTests
         Exec("INSERT INTO SIIRE (KAISYA, CD, NM) VALUES (1, 10, '仕入先X')")
         Exec("INSERT INTO TENPO (KAISYA, CD, NM) VALUES (1, 1, '本店'), (1, 2, '支店')")
         Exec("INSERT INTO SNAME (KAISYA, MAIN, SUB, NM) VALUES (1, 98, 3, 'セール'), (1, 3, 2, '2026年春'), (1, 6, 2, 'M'), (1, 6, 3, 'L')")
-        Exec("INSERT INTO SYOHN (KAISYA, SIIRE, HINBAN, SIZENO) VALUES (1, 10, 'AB-1', 3), (1, 10, 'AB-1', 2), (1, 10, 'AB-1', 2)")
+        Exec("INSERT INTO SYOHN (KAISYA, SIIRE, HINBAN, SIZENO) VALUES (1, 10, 'AB-1', 3), (1, 10, 'AB-1', 2), (1, 10, 'AB-1', 2), (1, 10, 'AB-1', NULL)")
         frm = Nothing
     End Sub
 
@@ -67,7 +67,7 @@ Public Class MainWindowTests
             Assert.AreEqual("セール", .Item("CM1").Value)
             Assert.AreEqual("", .Item("CM2").Value)
             Assert.AreEqual("2026年春", .Item("KISETU_NM").Value)
-            Assert.AreEqual("   M   L", frm.dgvTAG.Rows(0).Cells("SIZE_ALL").Value)
+            Assert.AreEqual("       M   L", frm.dgvTAG.Rows(0).Cells("SIZE_ALL").Value)
         End With
         frm.txt品番.Text = "AB"
         Press(frm, Keys.F11)
