@@ -4,6 +4,8 @@ set -e
 ROOT=$(pwd)
 export PGPORT=${PGPORT:-54329} PGHOST=${PGHOST:-localhost} PGUSER=postgres
 export MONO_IOMAP=all
+# The Windows fonts the forms name, as IPA Gothic (stubs/fonts.conf).
+export FONTCONFIG_FILE=$ROOT/stubs/fonts.conf
 PGDATA=${PGDATA_DIR:-/tmp/labelprinter-pg}
 PGBIN=/usr/lib/postgresql/15/bin
 
@@ -15,6 +17,7 @@ install_deps() {
     command -v gcc >/dev/null || need="$need gcc libc6-dev"
     command -v pgrep >/dev/null || need="$need procps"
     [ -x $PGBIN/initdb ] || need="$need postgresql-15"
+    dpkg -s fonts-ipafont-gothic >/dev/null 2>&1 || need="$need fonts-ipafont-gothic"
     if [ -n "$need" ]; then
         apt-get update -qq
         DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
