@@ -114,8 +114,9 @@ Partial Public Class TagPrintForm
 
                 ' Val of an empty or non-numeric box is 0, so an empty To field gives BETWEEN x
                 ' AND 0, which matches nothing unless x is 0. The supplier fields bound the MAKER
-                ' column. Only numbers reach the SQL text here, never quotes.
-                strSQL出力 = strSQL出力 & "  AND MAKER BETWEEN  " & CStr(Val(txtSiire_From.Text)) & " AND " & CStr(Val(txtSiire_To.Text))
+                ' column, or SIIRE when they hold supplier codes. Only numbers reach the SQL text
+                ' here, never quotes.
+                strSQL出力 = strSQL出力 & "  AND " & IIf(gstrMakerSiire = C_SIIRE, "SIIRE", "MAKER").ToString & " BETWEEN  " & CStr(Val(txtSiire_From.Text)) & " AND " & CStr(Val(txtSiire_To.Text))
                 If Trim(txt品番.Text) <> "" Then
                     ' Quotes are doubled so the input stays inside the literal; % and _ typed by
                     ' the user still act as wildcards.
@@ -207,7 +208,7 @@ Partial Public Class TagPrintForm
                     strSQL出力 = strSQL出力 & "  AND DENPNO  =  " & strDocKind(intDocKind)
                 End If
 
-                strSQL出力 = strSQL出力 & "  AND MAKER BETWEEN  " & CStr(Val(txtSiire_From.Text)) & " AND " & CStr(Val(txtSiire_To.Text))
+                strSQL出力 = strSQL出力 & "  AND " & IIf(gstrMakerSiire = C_SIIRE, "SIIRE", "MAKER").ToString & " BETWEEN  " & CStr(Val(txtSiire_From.Text)) & " AND " & CStr(Val(txtSiire_To.Text))
                 If Trim(txt品番.Text) <> "" Then
                     strSQL出力 = strSQL出力 & "  AND HINBAN LIKE '%" & Replace(Trim(txt品番.Text), "'", "''") & "%'"
                 End If

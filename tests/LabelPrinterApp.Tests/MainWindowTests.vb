@@ -111,11 +111,17 @@ Public Class MainWindowTests
     End Sub
 
     <Test>
-    Public Sub SupplierWordingFollowsTheParameter()
+    Public Sub SupplierWordingAndRangeFollowTheParameter()
         Exec("INSERT INTO SNAME (KAISYA, MAIN, SUB, VALUE1) VALUES (1, 999, 330, 1)")
+        AddTag(1)
+        AddTag(2, "SIIRE", 20)
         frm = StartForm()
         Assert.AreEqual("仕入先 :", frm.lblSiireCD.Text)
         Assert.AreEqual("仕入先X", frm.cboSiire_From.Text)
+        frm.txtSiire_From.Text = "10"
+        frm.txtSiire_To.Text = "10"
+        Press(frm, Keys.F11)
+        Assert.AreEqual("1", frm.lbl抽出件数.Text)
     End Sub
 
     <Test>
