@@ -565,7 +565,7 @@ Module modDRAMEMEX
         strHEDDA2 = gintJan2Hedda.ToString
         lngAns = -1
 
-        strJAN = strHEDDA2 & decUKIN.ToString.PadLeft(10, "0"c)
+        strJAN = strHEDDA2 & decUKIN.ToString("0").PadLeft(10, "0"c)
         If strJAN.Length = 12 Then
             gobjJan.mlngInJAN = CLng(strJAN)
             blnRes = gobjJan.fncＪＡＮ_Chk_Add()

@@ -46,7 +46,7 @@ Public Class ModuleTests
         Assert.AreEqual(2100120019802L, MakeJAN2(12, 1980))
         Assert.AreEqual(-1L, MakeJAN2(12345, 1980))
         Assert.AreEqual(-1L, MakeJAN2(12, 1234567))
-        Assert.AreEqual(2100000019809L, MakeJAN2_10(1980))
+        Assert.AreEqual({2100000019809L, 2100000019809L}, {MakeJAN2_10(1980), MakeJAN2_10(1980.0D)})
         Assert.AreEqual(-1L, MakeJAN2_10(12345678901D))
     End Sub
 
