@@ -36,9 +36,10 @@ Public Class frmDR300
         Dim i As Integer
         For i = 0 To DR300.glstItemForm.Count - 1
             Dim item As LabelPrinter.ItemForm = DR300.glstItemForm(i)
-            ' This item gets no settings; its row stays empty while No keeps the layout index, i +
-            ' 1.
+            ' This item gets no settings; its row holds only the name, which LabelPrinter skips,
+            ' while No keeps the layout index, i + 1.
             If item.strName = "発行枚数" Then
+                dgvItemInfo.Rows(i).Cells("ItemName").Value = item.strName
                 Continue For
             End If
 

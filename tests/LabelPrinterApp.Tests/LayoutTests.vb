@@ -27,7 +27,7 @@ Public Class LayoutTests
         Try
             Press(frm, Keys.F4)
             Assert.AreEqual({"  01_tag.mllay"}, lstLayouts)
-            Assert.AreEqual({"JAN1-CODE", Nothing, "変換年月"}, lstNames.Take(3))
+            Assert.AreEqual({"JAN1-CODE", "発行枚数", "変換年月"}, lstNames.Take(3))
         Finally
             frm.Close()
         End Try
@@ -71,6 +71,7 @@ Public Class LayoutTests
             Assert.AreEqual("設定値を保存しました。", Messages.Last)
             Dim strField As String = File.ReadAllText(Path.Combine(LabelDir, "01_tag.DR300Field"), Encoding.GetEncoding("Shift_JIS"))
             StringAssert.Contains("変換年月" & vbTab & "10" & vbTab & "0" & vbTab & "0300" & vbTab, strField)
+            StringAssert.Contains(vbCrLf & "発行枚数" & vbTab, strField)
             Assert.AreEqual(16, File.ReadAllText(Path.Combine(LabelDir, "01_tag.DR300Media")).Split({vbCrLf}, StringSplitOptions.None).Length)
 
             frmSet.dgvItemInfo.Rows.Clear()
