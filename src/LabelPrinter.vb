@@ -438,8 +438,8 @@ Public Class LabelPrinter
     Public Function SendLine(shtCode As Short) As Short
         SendLine = 0
 
-        ' CByte is outside the Try, so a code outside 0–255 throws to the caller. Write errors are
-        ' swallowed, and the result is 0 in every path.
+        ' CByte is outside the Try, so a code outside 0–255 throws to the caller. A write error
+        ' gives 1.
         Dim byt1 As Byte = CByte(shtCode)
         Dim bytCommand(1) As Byte
         bytCommand(0) = byt1
@@ -449,6 +449,7 @@ Public Class LabelPrinter
         Try
             gobjSerialPort.Write(bytCommand, 0, 1)
         Catch ex As Exception
+            SendLine = 1
         End Try
 
     End Function

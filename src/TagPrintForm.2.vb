@@ -44,7 +44,7 @@ Partial Public Class TagPrintForm
 
         Dim mfvi_ As FileVersionInfo
         mfvi_ = FileVersionInfo.GetVersionInfo(Application.StartupPath & "\clsCommDB.dll")
-        If Val(mfvi_.ProductVersion.Replace(".", "")) >= 2050 Then
+        If New Version(mfvi_.ProductMajorPart, mfvi_.ProductMinorPart, mfvi_.ProductBuildPart, mfvi_.ProductPrivatePart) >= New Version(2, 0, 5, 0) Then
             If gobjCommDB.gintSYS_TYPE = 1 Then
                 gblnASP = True
 

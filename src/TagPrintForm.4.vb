@@ -531,7 +531,12 @@ Partial Public Class TagPrintForm
         Next intColpos
 
 
-        lblMessage.Text = " タグのﾃﾞｰﾀﾌｧｲﾙを作成しました。印刷ﾌﾟﾛｸﾞﾗﾑ (TS0310P) で印刷して下さい。"
+        ' The file is reported as made only when no row failed and no cancel stopped the loop.
+        If strMessage = "" And mblnFlgCancel = False Then
+            lblMessage.Text = " タグのﾃﾞｰﾀﾌｧｲﾙを作成しました。印刷ﾌﾟﾛｸﾞﾗﾑ (TS0310P) で印刷して下さい。"
+        Else
+            lblMessage.Text = ""
+        End If
         lblMessage.Refresh()
         BtnPrint.Visible = True
         LabelPrint.Visible = True

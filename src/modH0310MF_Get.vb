@@ -143,7 +143,8 @@ Module modH0310MF_Get
         Dim drDBReader As DbDataReader = Nothing
 
         cmdDBCommand = Nothing
-        ' The table is cleared before the query, so a failed query leaves it empty.
+        ' The table is cleared before the query, so a failed query leaves it empty and shows its
+        ' error.
         DBTable.Clear()
         Try
             cmdDBCommand = gobjCommDB.mcnnMate.CreateCommand
@@ -158,6 +159,7 @@ Module modH0310MF_Get
             fncGet_DataTable = True
         Catch ex As Exception
             fncGet_DataTable = False
+            MessageBox.Show(ex.Message, "確認", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
         ' The reader and command are released on both the success and failure paths.
         If drDBReader IsNot Nothing AndAlso drDBReader.IsClosed = False Then
