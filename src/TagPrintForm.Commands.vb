@@ -141,26 +141,26 @@ Partial Public Class TagPrintForm
     Private Sub sub画面初期化(ByVal blnKeyInit As Boolean)
 
         With Me
-            .BtnDelete.Visible = True 'F1
+            .BtnClose.Visible = True 'F1
             .btn02.Visible = False 'F2
             .BtnClearCondition.Visible = True 'F3
             .btn04.Visible = Not gblnASP 'F4
-            .BtnCheckAll.Visible = False ' F5
-            .BtnUncheckAll.Visible = False 'F6
+            .BtnSelectAll.Visible = False ' F5
+            .BtnUnselectAll.Visible = False 'F6
             .btn07.Visible = Not gblnASP 'F7
-            ' Check, uncheck and print keys stay hidden until a search returns data.
-            .BtnPrintManual.Visible = False 'F9
+            ' Select, unselect and print keys stay hidden until a search returns data.
+            .BtnTestPrint.Visible = False 'F9
             .BtnSearch.Visible = True 'F11
             .BtnPrint.Visible = False 'F12
 
-            .LabelDelete.Visible = True 'F1
+            .LabelClose.Visible = True 'F1
             .lbl02.Visible = False 'F2
             .lbl03.Visible = True 'F3
             .lbl04.Visible = Not gblnASP 'F4
-            .LabelCheckAll.Visible = False ' F5
-            .LabelUncheckAll.Visible = False 'F6
+            .LabelSelectAll.Visible = False ' F5
+            .LabelUnselectAll.Visible = False 'F6
             .lbl07.Visible = Not gblnASP 'F7
-            .LabelPrintManual.Visible = False 'F9
+            .LabelTestPrint.Visible = False 'F9
             .LabelSearch.Visible = True 'F11
             .LabelPrint.Visible = False 'F12
         End With
@@ -198,7 +198,7 @@ Partial Public Class TagPrintForm
             ' Function keys act only when the matching on-screen button is visible, so the keys
             ' always offer the same commands as the buttons.
             Case System.Windows.Forms.Keys.F1 'F1キー
-                If BtnDelete.Visible = True Then btn01_Click(eventSender, Nothing)
+                If BtnClose.Visible = True Then btn01_Click(eventSender, Nothing)
 
             Case System.Windows.Forms.Keys.F2 'F2キー
                 If btn02.Visible = True Then btn02_Click(eventSender, Nothing)
@@ -210,10 +210,10 @@ Partial Public Class TagPrintForm
                 If btn04.Visible = True Then CallLayoutUtilty()
 
             Case System.Windows.Forms.Keys.F5 'F5キー
-                If BtnCheckAll.Visible = True Then btn05_Click(eventSender, Nothing)
+                If BtnSelectAll.Visible = True Then btn05_Click(eventSender, Nothing)
 
             Case System.Windows.Forms.Keys.F6 'F6キー
-                If BtnUncheckAll.Visible = True Then btn06_Click(eventSender, Nothing)
+                If BtnUnselectAll.Visible = True Then btn06_Click(eventSender, Nothing)
 
             Case System.Windows.Forms.Keys.F7 'F7キー
                 ' F7 does not check btn07's visibility; it always moves focus to the grid
@@ -222,7 +222,7 @@ Partial Public Class TagPrintForm
                 dgvTAG.Focus()
 
             Case System.Windows.Forms.Keys.F9 'F9キー
-                If BtnPrintManual.Visible = True Then PrintExecute(True)
+                If BtnTestPrint.Visible = True Then PrintExecute(True)
 
             Case System.Windows.Forms.Keys.F11 'F11キー
                 If BtnSearch.Visible = True Then btn11_Click(eventSender, Nothing)
@@ -234,7 +234,7 @@ Partial Public Class TagPrintForm
 
     End Sub
 
-    Private Sub btn01_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BtnDelete.Click
+    Private Sub btn01_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BtnClose.Click
         Dim strMSG As String
         Dim VbAns As System.Windows.Forms.DialogResult = System.Windows.Forms.DialogResult.No
 
@@ -300,17 +300,17 @@ Partial Public Class TagPrintForm
 
     End Sub
 
-    Private Sub btn05_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BtnCheckAll.Click
+    Private Sub btn05_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BtnSelectAll.Click
 
-        subCheckedALL()
+        subSelectALL()
         lblMessage.Text = ""
         lblMessage.Refresh()
 
     End Sub
 
-    Private Sub btn06_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BtnUncheckAll.Click
+    Private Sub btn06_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BtnUnselectAll.Click
 
-        subUnCheckedALL()
+        subUnselectALL()
         lblMessage.Text = ""
         lblMessage.Refresh()
 
@@ -320,7 +320,7 @@ Partial Public Class TagPrintForm
 
     End Sub
 
-    Private Sub btn09_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BtnPrintManual.Click
+    Private Sub btn09_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BtnTestPrint.Click
 
         PrintExecute(True)
 
@@ -356,17 +356,17 @@ Partial Public Class TagPrintForm
 
 
         If fncFindDispTag() Then
-            BtnCheckAll.Visible = True
-            BtnUncheckAll.Visible = True
+            BtnSelectAll.Visible = True
+            BtnUnselectAll.Visible = True
             BtnPrint.Visible = True
             ' Manual print is never offered when gblnASP is set, matching the startup message that
             ' leaves out F9.
-            BtnPrintManual.Visible = Not gblnASP
+            BtnTestPrint.Visible = Not gblnASP
 
-            LabelCheckAll.Visible = True
-            LabelUncheckAll.Visible = True
+            LabelSelectAll.Visible = True
+            LabelUnselectAll.Visible = True
             LabelPrint.Visible = True
-            LabelPrintManual.Visible = Not gblnASP
+            LabelTestPrint.Visible = Not gblnASP
 
             With dgvTAG
                 ' More than 17 rows (24 - 7) widens the grid to 980 pixels (931 + 49); a later

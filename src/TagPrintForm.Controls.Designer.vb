@@ -18,28 +18,28 @@ Partial Class TagPrintForm
     Friend WithEvents cboLayout As System.Windows.Forms.ComboBox
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents cntPanel1 As System.Windows.Forms.Panel
-    Friend WithEvents LabelUncheckAll As System.Windows.Forms.Label
-    Friend WithEvents BtnUncheckAll As System.Windows.Forms.Button
+    Friend WithEvents LabelUnselectAll As System.Windows.Forms.Label
+    Friend WithEvents BtnUnselectAll As System.Windows.Forms.Button
     Friend WithEvents LabelPrint As System.Windows.Forms.Label
     Friend WithEvents BtnPrint As System.Windows.Forms.Button
     Friend WithEvents lblMessage As System.Windows.Forms.Label
-    Friend WithEvents LabelPrintManual As System.Windows.Forms.Label
+    Friend WithEvents LabelTestPrint As System.Windows.Forms.Label
     Friend WithEvents lbl07 As System.Windows.Forms.Label
     Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
     Friend WithEvents LabelSearch As System.Windows.Forms.Label
-    Friend WithEvents LabelCheckAll As System.Windows.Forms.Label
+    Friend WithEvents LabelSelectAll As System.Windows.Forms.Label
     Friend WithEvents lbl04 As System.Windows.Forms.Label
     Friend WithEvents lbl03 As System.Windows.Forms.Label
     Friend WithEvents lbl02 As System.Windows.Forms.Label
     Friend WithEvents BtnSearch As System.Windows.Forms.Button
-    Friend WithEvents BtnPrintManual As System.Windows.Forms.Button
+    Friend WithEvents BtnTestPrint As System.Windows.Forms.Button
     Friend WithEvents btn07 As System.Windows.Forms.Button
-    Friend WithEvents BtnCheckAll As System.Windows.Forms.Button
+    Friend WithEvents BtnSelectAll As System.Windows.Forms.Button
     Friend WithEvents btn04 As System.Windows.Forms.Button
-    Friend WithEvents BtnDelete As System.Windows.Forms.Button
+    Friend WithEvents BtnClose As System.Windows.Forms.Button
     Friend WithEvents btn02 As System.Windows.Forms.Button
     Friend WithEvents BtnClearCondition As System.Windows.Forms.Button
-    Friend WithEvents LabelDelete As System.Windows.Forms.Label
+    Friend WithEvents LabelClose As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents lbl抽出件数 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label

@@ -89,28 +89,28 @@ Partial Class TagPrintForm
         Me.lblSiireCD = New System.Windows.Forms.Label
         Me.cboPrinter = New System.Windows.Forms.ComboBox
         Me.cntPanel1 = New System.Windows.Forms.Panel
-        Me.LabelUncheckAll = New System.Windows.Forms.Label
-        Me.BtnUncheckAll = New System.Windows.Forms.Button
+        Me.LabelUnselectAll = New System.Windows.Forms.Label
+        Me.BtnUnselectAll = New System.Windows.Forms.Button
         Me.LabelPrint = New System.Windows.Forms.Label
         Me.BtnPrint = New System.Windows.Forms.Button
         Me.lblMessage = New System.Windows.Forms.Label
-        Me.LabelPrintManual = New System.Windows.Forms.Label
+        Me.LabelTestPrint = New System.Windows.Forms.Label
         Me.lbl07 = New System.Windows.Forms.Label
         Me.ProgressBar1 = New System.Windows.Forms.ProgressBar
         Me.LabelSearch = New System.Windows.Forms.Label
-        Me.LabelCheckAll = New System.Windows.Forms.Label
+        Me.LabelSelectAll = New System.Windows.Forms.Label
         Me.lbl04 = New System.Windows.Forms.Label
         Me.lbl03 = New System.Windows.Forms.Label
         Me.lbl02 = New System.Windows.Forms.Label
         Me.BtnSearch = New System.Windows.Forms.Button
-        Me.BtnPrintManual = New System.Windows.Forms.Button
+        Me.BtnTestPrint = New System.Windows.Forms.Button
         Me.btn07 = New System.Windows.Forms.Button
-        Me.BtnCheckAll = New System.Windows.Forms.Button
+        Me.BtnSelectAll = New System.Windows.Forms.Button
         Me.btn04 = New System.Windows.Forms.Button
-        Me.BtnDelete = New System.Windows.Forms.Button
+        Me.BtnClose = New System.Windows.Forms.Button
         Me.btn02 = New System.Windows.Forms.Button
         Me.BtnClearCondition = New System.Windows.Forms.Button
-        Me.LabelDelete = New System.Windows.Forms.Label
+        Me.LabelClose = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
         Me.lbl抽出件数 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
@@ -802,61 +802,61 @@ Partial Class TagPrintForm
         '
         Me.cntPanel1.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.cntPanel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.cntPanel1.Controls.Add(Me.LabelUncheckAll)
-        Me.cntPanel1.Controls.Add(Me.BtnUncheckAll)
+        Me.cntPanel1.Controls.Add(Me.LabelUnselectAll)
+        Me.cntPanel1.Controls.Add(Me.BtnUnselectAll)
         Me.cntPanel1.Controls.Add(Me.LabelPrint)
         Me.cntPanel1.Controls.Add(Me.BtnPrint)
         Me.cntPanel1.Controls.Add(Me.lblMessage)
-        Me.cntPanel1.Controls.Add(Me.LabelPrintManual)
+        Me.cntPanel1.Controls.Add(Me.LabelTestPrint)
         Me.cntPanel1.Controls.Add(Me.lbl07)
         Me.cntPanel1.Controls.Add(Me.ProgressBar1)
         Me.cntPanel1.Controls.Add(Me.LabelSearch)
-        Me.cntPanel1.Controls.Add(Me.LabelCheckAll)
+        Me.cntPanel1.Controls.Add(Me.LabelSelectAll)
         Me.cntPanel1.Controls.Add(Me.lbl04)
         Me.cntPanel1.Controls.Add(Me.lbl03)
         Me.cntPanel1.Controls.Add(Me.lbl02)
         Me.cntPanel1.Controls.Add(Me.BtnSearch)
-        Me.cntPanel1.Controls.Add(Me.BtnPrintManual)
+        Me.cntPanel1.Controls.Add(Me.BtnTestPrint)
         Me.cntPanel1.Controls.Add(Me.btn07)
-        Me.cntPanel1.Controls.Add(Me.BtnCheckAll)
+        Me.cntPanel1.Controls.Add(Me.BtnSelectAll)
         Me.cntPanel1.Controls.Add(Me.btn04)
-        Me.cntPanel1.Controls.Add(Me.BtnDelete)
+        Me.cntPanel1.Controls.Add(Me.BtnClose)
         Me.cntPanel1.Controls.Add(Me.btn02)
         Me.cntPanel1.Controls.Add(Me.BtnClearCondition)
-        Me.cntPanel1.Controls.Add(Me.LabelDelete)
+        Me.cntPanel1.Controls.Add(Me.LabelClose)
         Me.cntPanel1.ForeColor = System.Drawing.SystemColors.ControlDarkDark
         Me.cntPanel1.Location = New System.Drawing.Point(0, 612)
         Me.cntPanel1.Name = "cntPanel1"
         Me.cntPanel1.Size = New System.Drawing.Size(1016, 99)
         Me.cntPanel1.TabIndex = 3
         '
-        'LabelUncheckAll
+        'LabelUnselectAll
         '
-        Me.LabelUncheckAll.AccessibleRole = System.Windows.Forms.AccessibleRole.TitleBar
-        Me.LabelUncheckAll.BackColor = System.Drawing.Color.Silver
-        Me.LabelUncheckAll.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.LabelUncheckAll.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.LabelUncheckAll.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.LabelUncheckAll.Location = New System.Drawing.Point(468, 40)
-        Me.LabelUncheckAll.Name = "lbl06"
-        Me.LabelUncheckAll.Size = New System.Drawing.Size(78, 20)
-        Me.LabelUncheckAll.TabIndex = 15
-        Me.LabelUncheckAll.Text = "F6"
-        Me.LabelUncheckAll.Visible = False
+        Me.LabelUnselectAll.AccessibleRole = System.Windows.Forms.AccessibleRole.TitleBar
+        Me.LabelUnselectAll.BackColor = System.Drawing.Color.Silver
+        Me.LabelUnselectAll.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LabelUnselectAll.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.LabelUnselectAll.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LabelUnselectAll.Location = New System.Drawing.Point(468, 40)
+        Me.LabelUnselectAll.Name = "lbl06"
+        Me.LabelUnselectAll.Size = New System.Drawing.Size(78, 20)
+        Me.LabelUnselectAll.TabIndex = 15
+        Me.LabelUnselectAll.Text = "F6"
+        Me.LabelUnselectAll.Visible = False
         '
-        'BtnUncheckAll
+        'BtnUnselectAll
         '
-        Me.BtnUncheckAll.BackColor = System.Drawing.SystemColors.ControlLight
-        Me.BtnUncheckAll.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.BtnUncheckAll.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.BtnUncheckAll.Location = New System.Drawing.Point(468, 60)
-        Me.BtnUncheckAll.Name = "btn06"
-        Me.BtnUncheckAll.Size = New System.Drawing.Size(86, 32)
-        Me.BtnUncheckAll.TabIndex = 4
-        Me.BtnUncheckAll.Tag = "5"
-        Me.BtnUncheckAll.Text = "選択解除"
-        Me.BtnUncheckAll.UseVisualStyleBackColor = True
-        Me.BtnUncheckAll.Visible = False
+        Me.BtnUnselectAll.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.BtnUnselectAll.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BtnUnselectAll.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BtnUnselectAll.Location = New System.Drawing.Point(468, 60)
+        Me.BtnUnselectAll.Name = "btn06"
+        Me.BtnUnselectAll.Size = New System.Drawing.Size(86, 32)
+        Me.BtnUnselectAll.TabIndex = 4
+        Me.BtnUnselectAll.Tag = "5"
+        Me.BtnUnselectAll.Text = "選択解除"
+        Me.BtnUnselectAll.UseVisualStyleBackColor = True
+        Me.BtnUnselectAll.Visible = False
         '
         'LabelPrint
         '
@@ -897,18 +897,18 @@ Partial Class TagPrintForm
         Me.lblMessage.Text = "処理中です"
         Me.lblMessage.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'LabelPrintManual
+        'LabelTestPrint
         '
-        Me.LabelPrintManual.AccessibleRole = System.Windows.Forms.AccessibleRole.TitleBar
-        Me.LabelPrintManual.BackColor = System.Drawing.Color.Silver
-        Me.LabelPrintManual.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.LabelPrintManual.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.LabelPrintManual.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.LabelPrintManual.Location = New System.Drawing.Point(704, 40)
-        Me.LabelPrintManual.Name = "lbl09"
-        Me.LabelPrintManual.Size = New System.Drawing.Size(78, 20)
-        Me.LabelPrintManual.TabIndex = 17
-        Me.LabelPrintManual.Text = "F9"
+        Me.LabelTestPrint.AccessibleRole = System.Windows.Forms.AccessibleRole.TitleBar
+        Me.LabelTestPrint.BackColor = System.Drawing.Color.Silver
+        Me.LabelTestPrint.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LabelTestPrint.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.LabelTestPrint.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LabelTestPrint.Location = New System.Drawing.Point(704, 40)
+        Me.LabelTestPrint.Name = "lbl09"
+        Me.LabelTestPrint.Size = New System.Drawing.Size(78, 20)
+        Me.LabelTestPrint.TabIndex = 17
+        Me.LabelTestPrint.Text = "F9"
         '
         'lbl07
         '
@@ -944,19 +944,19 @@ Partial Class TagPrintForm
         Me.LabelSearch.TabIndex = 18
         Me.LabelSearch.Text = "F11"
         '
-        'LabelCheckAll
+        'LabelSelectAll
         '
-        Me.LabelCheckAll.AccessibleRole = System.Windows.Forms.AccessibleRole.TitleBar
-        Me.LabelCheckAll.BackColor = System.Drawing.Color.Silver
-        Me.LabelCheckAll.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.LabelCheckAll.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.LabelCheckAll.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.LabelCheckAll.Location = New System.Drawing.Point(380, 40)
-        Me.LabelCheckAll.Name = "lbl05"
-        Me.LabelCheckAll.Size = New System.Drawing.Size(78, 20)
-        Me.LabelCheckAll.TabIndex = 14
-        Me.LabelCheckAll.Text = "F5"
-        Me.LabelCheckAll.Visible = False
+        Me.LabelSelectAll.AccessibleRole = System.Windows.Forms.AccessibleRole.TitleBar
+        Me.LabelSelectAll.BackColor = System.Drawing.Color.Silver
+        Me.LabelSelectAll.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LabelSelectAll.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.LabelSelectAll.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LabelSelectAll.Location = New System.Drawing.Point(380, 40)
+        Me.LabelSelectAll.Name = "lbl05"
+        Me.LabelSelectAll.Size = New System.Drawing.Size(78, 20)
+        Me.LabelSelectAll.TabIndex = 14
+        Me.LabelSelectAll.Text = "F5"
+        Me.LabelSelectAll.Visible = False
         '
         'lbl04
         '
@@ -1011,18 +1011,18 @@ Partial Class TagPrintForm
         Me.BtnSearch.Text = "検索"
         Me.BtnSearch.UseVisualStyleBackColor = True
         '
-        'BtnPrintManual
+        'BtnTestPrint
         '
-        Me.BtnPrintManual.BackColor = System.Drawing.SystemColors.ControlLight
-        Me.BtnPrintManual.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.BtnPrintManual.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.BtnPrintManual.Location = New System.Drawing.Point(704, 60)
-        Me.BtnPrintManual.Name = "btn09"
-        Me.BtnPrintManual.Size = New System.Drawing.Size(88, 32)
-        Me.BtnPrintManual.TabIndex = 2
-        Me.BtnPrintManual.Tag = "9"
-        Me.BtnPrintManual.Text = "テスト印刷"
-        Me.BtnPrintManual.UseVisualStyleBackColor = True
+        Me.BtnTestPrint.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.BtnTestPrint.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BtnTestPrint.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BtnTestPrint.Location = New System.Drawing.Point(704, 60)
+        Me.BtnTestPrint.Name = "btn09"
+        Me.BtnTestPrint.Size = New System.Drawing.Size(88, 32)
+        Me.BtnTestPrint.TabIndex = 2
+        Me.BtnTestPrint.Tag = "9"
+        Me.BtnTestPrint.Text = "テスト印刷"
+        Me.BtnTestPrint.UseVisualStyleBackColor = True
         '
         'btn07
         '
@@ -1037,19 +1037,19 @@ Partial Class TagPrintForm
         Me.btn07.Text = "手動入力"
         Me.btn07.UseVisualStyleBackColor = True
         '
-        'BtnCheckAll
+        'BtnSelectAll
         '
-        Me.BtnCheckAll.BackColor = System.Drawing.SystemColors.ControlLight
-        Me.BtnCheckAll.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.BtnCheckAll.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.BtnCheckAll.Location = New System.Drawing.Point(380, 60)
-        Me.BtnCheckAll.Name = "btn05"
-        Me.BtnCheckAll.Size = New System.Drawing.Size(86, 32)
-        Me.BtnCheckAll.TabIndex = 5
-        Me.BtnCheckAll.Tag = "5"
-        Me.BtnCheckAll.Text = "全 選択"
-        Me.BtnCheckAll.UseVisualStyleBackColor = True
-        Me.BtnCheckAll.Visible = False
+        Me.BtnSelectAll.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.BtnSelectAll.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BtnSelectAll.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BtnSelectAll.Location = New System.Drawing.Point(380, 60)
+        Me.BtnSelectAll.Name = "btn05"
+        Me.BtnSelectAll.Size = New System.Drawing.Size(86, 32)
+        Me.BtnSelectAll.TabIndex = 5
+        Me.BtnSelectAll.Tag = "5"
+        Me.BtnSelectAll.Text = "全 選択"
+        Me.BtnSelectAll.UseVisualStyleBackColor = True
+        Me.BtnSelectAll.Visible = False
         '
         'btn04
         '
@@ -1064,18 +1064,18 @@ Partial Class TagPrintForm
         Me.btn04.Text = "レイアウト編集"
         Me.btn04.UseVisualStyleBackColor = True
         '
-        'BtnDelete
+        'BtnClose
         '
-        Me.BtnDelete.BackColor = System.Drawing.SystemColors.ControlLight
-        Me.BtnDelete.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.BtnDelete.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.BtnDelete.Location = New System.Drawing.Point(16, 60)
-        Me.BtnDelete.Name = "btn01"
-        Me.BtnDelete.Size = New System.Drawing.Size(80, 32)
-        Me.BtnDelete.TabIndex = 9
-        Me.BtnDelete.Tag = "1"
-        Me.BtnDelete.Text = "終了"
-        Me.BtnDelete.UseVisualStyleBackColor = True
+        Me.BtnClose.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.BtnClose.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BtnClose.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BtnClose.Location = New System.Drawing.Point(16, 60)
+        Me.BtnClose.Name = "btn01"
+        Me.BtnClose.Size = New System.Drawing.Size(80, 32)
+        Me.BtnClose.TabIndex = 9
+        Me.BtnClose.Tag = "1"
+        Me.BtnClose.Text = "終了"
+        Me.BtnClose.UseVisualStyleBackColor = True
         '
         'btn02
         '
@@ -1103,17 +1103,17 @@ Partial Class TagPrintForm
         Me.BtnClearCondition.Text = "中止"
         Me.BtnClearCondition.UseVisualStyleBackColor = True
         '
-        'LabelDelete
+        'LabelClose
         '
-        Me.LabelDelete.AccessibleRole = System.Windows.Forms.AccessibleRole.TitleBar
-        Me.LabelDelete.BackColor = System.Drawing.Color.Silver
-        Me.LabelDelete.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.LabelDelete.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.LabelDelete.Location = New System.Drawing.Point(16, 40)
-        Me.LabelDelete.Name = "lbl01"
-        Me.LabelDelete.Size = New System.Drawing.Size(78, 20)
-        Me.LabelDelete.TabIndex = 10
-        Me.LabelDelete.Text = "F1"
+        Me.LabelClose.AccessibleRole = System.Windows.Forms.AccessibleRole.TitleBar
+        Me.LabelClose.BackColor = System.Drawing.Color.Silver
+        Me.LabelClose.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LabelClose.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LabelClose.Location = New System.Drawing.Point(16, 40)
+        Me.LabelClose.Name = "lbl01"
+        Me.LabelClose.Size = New System.Drawing.Size(78, 20)
+        Me.LabelClose.TabIndex = 10
+        Me.LabelClose.Text = "F1"
         '
         'Label1
         '

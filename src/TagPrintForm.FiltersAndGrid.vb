@@ -312,7 +312,7 @@ End Function
     ''' The grid reuses its editing control across cells, so handlers are attached on every edit and
     ''' removed in CellEndEdit. Without the removal they would stack and fire once per earlier edit.
     ''' </summary>
-    Private Sub DataGridView1_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles dgvTAG.EditingControlShowing
+    Private Sub dgvTAG_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles dgvTAG.EditingControlShowing
         ' 編集モードになった時のイベント
         ' 編集時にテキストボックスコントロールのイベントハンドラーを変更する
         TextEditCtrl = e.Control
@@ -359,7 +359,7 @@ End Function
 
     End Sub
 
-    Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTAG.CellEndEdit
+    Private Sub dgvTAG_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTAG.CellEndEdit
         ' 編集終了の時のイベント
         ' TextEditCtrl_KeyPress, TextEditCtrl_TextChangedのイベントを削除する
         If TextEditCtrl Is Nothing Then Return
@@ -416,7 +416,7 @@ End Function
         End If
     End Sub
 
-    Private Sub dgvSyohn_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvTAG.SelectionChanged
+    Private Sub dgvTAG_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvTAG.SelectionChanged
 
         ' This counts selected rows, not rows ticked as complete.
         lbl選択件数.Text = dgvTAG.SelectedRows.Count.ToString
@@ -465,7 +465,7 @@ End Function
     ''' <summary>
     ''' This clears row selection only. The Complete checks are left as they are.
     ''' </summary>
-    Private Sub subUnCheckedALL()
+    Private Sub subUnselectALL()
 
         Dim i As Integer
 
@@ -480,7 +480,7 @@ End Function
     ''' <summary>
     ''' Selects every row. The Complete checks are left as they are.
     ''' </summary>
-    Private Sub subCheckedALL()
+    Private Sub subSelectALL()
 
         Dim i As Integer
 

@@ -747,44 +747,44 @@ Partial Public Class TagPrintForm
         'Fキーの表示制御
         With Me
             '初期化
-            .BtnDelete.BackColor = Color.LightCoral
-            .BtnDelete.ForeColor = Color.Black
+            .BtnClose.BackColor = Color.LightCoral
+            .BtnClose.ForeColor = Color.Black
             .btn02.BackColor = Color.MistyRose
             .btn02.ForeColor = Color.Black
             .BtnClearCondition.BackColor = Color.LightPink
             .BtnClearCondition.ForeColor = Color.Red
             .btn04.BackColor = bcolorG
             .btn04.ForeColor = bcolorBlack
-            .BtnCheckAll.BackColor = bcolorY
-            .BtnCheckAll.ForeColor = cyanG
-            .BtnUncheckAll.BackColor = bcolorP
-            .BtnUncheckAll.ForeColor = cyanR
-            .BtnPrintManual.BackColor = bcolorW
-            .BtnPrintManual.ForeColor = cyanE
+            .BtnSelectAll.BackColor = bcolorY
+            .BtnSelectAll.ForeColor = cyanG
+            .BtnUnselectAll.BackColor = bcolorP
+            .BtnUnselectAll.ForeColor = cyanR
+            .BtnTestPrint.BackColor = bcolorW
+            .BtnTestPrint.ForeColor = cyanE
             .BtnSearch.BackColor = System.Drawing.Color.LightGray
             .BtnSearch.ForeColor = System.Drawing.Color.Black
             .BtnPrint.BackColor = System.Drawing.Color.WhiteSmoke
             .BtnPrint.ForeColor = System.Drawing.Color.DarkGreen
 
-            .BtnDelete.Visible = True
+            .BtnClose.Visible = True
             .btn02.Visible = False
             .BtnClearCondition.Visible = True
             .btn04.Visible = Not gblnASP
-            .BtnCheckAll.Visible = False
-            .BtnUncheckAll.Visible = False
+            .BtnSelectAll.Visible = False
+            .BtnUnselectAll.Visible = False
             .btn07.Visible = Not gblnASP
-            .BtnPrintManual.Visible = False
+            .BtnTestPrint.Visible = False
             .BtnSearch.Visible = True
             .BtnPrint.Visible = False
 
-            .LabelDelete.Visible = True
+            .LabelClose.Visible = True
             .lbl02.Visible = False
             .lbl03.Visible = True
             .lbl04.Visible = Not gblnASP
-            .LabelCheckAll.Visible = False
-            .LabelUncheckAll.Visible = False
+            .LabelSelectAll.Visible = False
+            .LabelUnselectAll.Visible = False
             .lbl07.Visible = Not gblnASP
-            .LabelPrintManual.Visible = False
+            .LabelTestPrint.Visible = False
             .LabelSearch.Visible = True
             .LabelPrint.Visible = False
 

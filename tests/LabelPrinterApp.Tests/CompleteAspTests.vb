@@ -94,7 +94,7 @@ Public Class CompleteAspTests
     Public Sub AspF12WritesOneLinePerSelectedRowWithTheSecondRowJans()
         Dim strLines() As String = StartAsp()
         Assert.AreEqual({"タグファイル 作成", "データ作成"}, {frm.CntHP.mcntHP_NAME(0), frm.BtnPrint.Text})
-        Assert.AreEqual({False, False, False, False}, {frm.GroupBox1.Visible, frm.btn04.Visible, frm.btn07.Visible, frm.BtnPrintManual.Visible})
+        Assert.AreEqual({False, False, False, False}, {frm.GroupBox1.Visible, frm.btn04.Visible, frm.btn07.Visible, frm.BtnTestPrint.Visible})
         Assert.AreEqual(2, strLines.Length)
         Dim strFields() As String = strLines(0).Split(ControlChars.Tab)
         Assert.AreEqual(33, strFields.Length)
