@@ -42,9 +42,9 @@ Partial Public Class TagPrintForm
             .lblTenpoNM_To.Text = ""
         End With
 
-        Dim mfvi_ As FileVersionInfo
-        mfvi_ = FileVersionInfo.GetVersionInfo(Application.StartupPath & "\clsCommDB.dll")
-        If New Version(mfvi_.ProductMajorPart, mfvi_.ProductMinorPart, mfvi_.ProductBuildPart, mfvi_.ProductPrivatePart) >= New Version(2, 0, 5, 0) Then
+        Dim fviCommDB As FileVersionInfo
+        fviCommDB = FileVersionInfo.GetVersionInfo(Application.StartupPath & "\clsCommDB.dll")
+        If New Version(fviCommDB.ProductMajorPart, fviCommDB.ProductMinorPart, fviCommDB.ProductBuildPart, fviCommDB.ProductPrivatePart) >= New Version(2, 0, 5, 0) Then
             If gobjCommDB.gintSYS_TYPE = 1 Then
                 gblnASP = True
 

@@ -60,7 +60,7 @@ Partial Class frmDR300
         Me.txtMedia_02 = New NnsTextBox.NnsTextBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtMedia_01 = New NnsTextBox.NnsTextBox()
-        Me.lblSiireCD = New System.Windows.Forms.Label()
+        Me.lblMedia_00 = New System.Windows.Forms.Label()
         Me.txtMedia_00 = New NnsTextBox.NnsTextBox()
         Me.Label9 = New System.Windows.Forms.Label()
         Me.cboLayout = New System.Windows.Forms.ComboBox()
@@ -160,7 +160,7 @@ Partial Class frmDR300
         Me.GroupBox1.Controls.Add(Me.txtMedia_02)
         Me.GroupBox1.Controls.Add(Me.Label1)
         Me.GroupBox1.Controls.Add(Me.txtMedia_01)
-        Me.GroupBox1.Controls.Add(Me.lblSiireCD)
+        Me.GroupBox1.Controls.Add(Me.lblMedia_00)
         Me.GroupBox1.Controls.Add(Me.txtMedia_00)
         Me.GroupBox1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.GroupBox1.Location = New System.Drawing.Point(4, 140)
@@ -835,18 +835,18 @@ Partial Class frmDR300
         Me.txtMedia_01.Text = "1"
         Me.txtMedia_01.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
-        'lblSiireCD
+        'lblMedia_00
         '
-        Me.lblSiireCD.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblSiireCD.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.lblSiireCD.ForeColor = System.Drawing.Color.Black
-        Me.lblSiireCD.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.lblSiireCD.Location = New System.Drawing.Point(8, 20)
-        Me.lblSiireCD.Name = "lblSiireCD"
-        Me.lblSiireCD.Size = New System.Drawing.Size(112, 24)
-        Me.lblSiireCD.TabIndex = 9
-        Me.lblSiireCD.Text = "用紙サイズ（縦）"
-        Me.lblSiireCD.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblMedia_00.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblMedia_00.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.lblMedia_00.ForeColor = System.Drawing.Color.Black
+        Me.lblMedia_00.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblMedia_00.Location = New System.Drawing.Point(8, 20)
+        Me.lblMedia_00.Name = "lblMedia_00"
+        Me.lblMedia_00.Size = New System.Drawing.Size(112, 24)
+        Me.lblMedia_00.TabIndex = 9
+        Me.lblMedia_00.Text = "用紙サイズ（縦）"
+        Me.lblMedia_00.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtMedia_00
         '
@@ -1198,7 +1198,7 @@ Partial Class frmDR300
     End Sub
     Friend WithEvents dgvItemInfo As System.Windows.Forms.DataGridView
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents lblSiireCD As System.Windows.Forms.Label
+    Friend WithEvents lblMedia_00 As System.Windows.Forms.Label
     Friend WithEvents txtMedia_00 As NnsTextBox.NnsTextBox
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents btnGetInfo As System.Windows.Forms.Button

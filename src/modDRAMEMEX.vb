@@ -782,8 +782,8 @@ Module modDRAMEMEX
                                ) As Decimal
         Dim blnRes As Boolean
         Dim strMSG As String
-        Dim intTaxNo如 As Integer = 1
-        Dim decRITU如 As Decimal = 0
+        Dim intTaxNo As Integer = 1
+        Dim decRITU As Decimal = 0
         blnRes = True
 
         If intBumon > 0 Then '部門設定がある場合、部門設定から税区分を獲得し税区分から税率を設定
@@ -795,7 +795,7 @@ Module modDRAMEMEX
             End With
             blnRes = gobjBumon.fnc部門_get()
             If blnRes = True Then '税区分
-                intTaxNo如 = gobjBumon.mudtBUMON(0).mintTAXNO
+                intTaxNo = gobjBumon.mudtBUMON(0).mintTAXNO
             End If
         End If
 
@@ -804,14 +804,14 @@ Module modDRAMEMEX
             ReDim gobjTaxmf.mudtTAXMF(0)
             With gobjTaxmf
                 .mintKAISYA = gintIni会社
-                .mintCD = intTaxNo如
+                .mintCD = intTaxNo
                 blnRes = .fncTAXMF_Check()
                 If blnRes = True Then
                     If .mintZDATE = 0 _
                     Or .mintZDATE > intDate Then
-                        decRITU如 = .mdecRITU1
+                        decRITU = .mdecRITU1
                     Else
-                        decRITU如 = .mdecRITU2
+                        decRITU = .mdecRITU2
                     End If
                 Else
 
@@ -832,7 +832,7 @@ Module modDRAMEMEX
             .mintInType = int端数処理
             .mintInKeta = 0
             ' CInt rounds a fractional rate to an even whole number, e.g. 8.5 becomes 8.
-            .mintTAX = CInt(decRITU如)
+            .mintTAX = CInt(decRITU)
             .subTAXIN()
         End With
 
@@ -851,8 +851,8 @@ Module modDRAMEMEX
                                ) As Decimal
         Dim blnRes As Boolean
         Dim strMSG As String
-        Dim intTaxNo如 As Integer = 1
-        Dim decRITU如 As Decimal = 0
+        Dim intTaxNo As Integer = 1
+        Dim decRITU As Decimal = 0
         blnRes = True
 
         If intBumon > 0 Then '部門設定がある場合、部門設定から税区分を獲得し税区分から税率を設定
@@ -863,7 +863,7 @@ Module modDRAMEMEX
             End With
             blnRes = gobjBumon.fnc部門_get()
             If blnRes = True Then '税区分
-                intTaxNo如 = gobjBumon.mudtBUMON(0).mintTAXNO
+                intTaxNo = gobjBumon.mudtBUMON(0).mintTAXNO
             End If
         End If
 
@@ -872,14 +872,14 @@ Module modDRAMEMEX
             ReDim gobjTaxmf.mudtTAXMF(0)
             With gobjTaxmf
                 .mintKAISYA = gintIni会社
-                .mintCD = intTaxNo如
+                .mintCD = intTaxNo
                 blnRes = .fncTAXMF_Check()
                 If blnRes = True Then
                     If .mintZDATE = 0 _
                     Or .mintZDATE > intDate Then
-                        decRITU如 = .mdecRITU1
+                        decRITU = .mdecRITU1
                     Else
-                        decRITU如 = .mdecRITU2
+                        decRITU = .mdecRITU2
                     End If
                 Else
 
@@ -897,7 +897,7 @@ Module modDRAMEMEX
             .mdecTAXInData = dec税込額
             .mintInType = int端数処理
             .mintInKeta = 0
-            .mintTAX = CInt(decRITU如)
+            .mintTAX = CInt(decRITU)
             .subTAXOut()
         End With
 
