@@ -153,7 +153,7 @@ Public Class LabelPrinter
 
         ' Replace is case-sensitive and changes every "mllay" in the path, including directory
         ' names; for example "tag.mllay" becomes "tag.DR300Field".
-        strFieldParamFile = Replace(strBuf, "mllay", "DR300Field")
+        strFieldParamFile = Replace(strBuf, "mllay", C_DR300_FIELD)
 
         If My.Computer.FileSystem.FileExists(strFieldParamFile) Then
             '定型項目設定ファイルがある場合
@@ -220,7 +220,7 @@ Public Class LabelPrinter
         Dim strBuf As String = MLmeControl.LayoutFile
         Dim strMediaParamFile As String = ""
 
-        strMediaParamFile = Replace(strBuf, "mllay", "DR300Media")
+        strMediaParamFile = Replace(strBuf, "mllay", C_DR300_MEDIA)
 
         If My.Computer.FileSystem.FileExists(strMediaParamFile) Then
             Dim bytAfter() As Byte

@@ -10,7 +10,7 @@ Partial Public Class TagPrintForm
 
     Private Sub frmDRAMEMEX_Shown(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Shown
 
-        Dim pstrLayoutPath As String = Application.StartupPath & "\Label"
+        Dim pstrLayoutPath As String = Application.StartupPath & C_DIR_LABEL
         Dim pstrErrMsg As String
 
         CntHP.mcntHP_Disp()
@@ -55,7 +55,7 @@ Partial Public Class TagPrintForm
         cboSiire_To.DataSource = gdtbMAKER
         cboSiire_To.DisplayMember = "NM"
 
-        If gstrMakerSiire = "仕入先" Then
+        If gstrMakerSiire = C_SIIRE Then
             lblSiireCD.Text = gstrMakerSiire & " :"
         End If
 

@@ -734,16 +734,6 @@ Partial Public Class TagPrintForm
 
 #Region "Form Show時処理(初期値設定 Fキー編)"
     Private Sub Init_FuncPanel()
-        Dim cyanG As Color = Color.FromArgb(40, 255, 40)
-        Dim cyanR As Color = Color.FromArgb(255, 130, 0)
-        Dim cyanE As Color = Color.FromArgb(0, 130, 255)
-
-        Dim bcolorBlack As Color = Color.Black
-        Dim bcolorG As Color = Color.FromArgb(235, 235, 235)
-        Dim bcolorY As Color = Color.FromArgb(190, 255, 190)
-        Dim bcolorP As Color = Color.FromArgb(255, 255, 190)
-        Dim bcolorW As Color = Color.FromArgb(190, 255, 255)
-
         'Fキーの表示制御
         With Me
             '初期化
@@ -753,14 +743,14 @@ Partial Public Class TagPrintForm
             .btn02.ForeColor = Color.Black
             .BtnClearCondition.BackColor = Color.LightPink
             .BtnClearCondition.ForeColor = Color.Red
-            .btn04.BackColor = bcolorG
-            .btn04.ForeColor = bcolorBlack
-            .BtnSelectAll.BackColor = bcolorY
-            .BtnSelectAll.ForeColor = cyanG
-            .BtnUnselectAll.BackColor = bcolorP
-            .BtnUnselectAll.ForeColor = cyanR
-            .BtnTestPrint.BackColor = bcolorW
-            .BtnTestPrint.ForeColor = cyanE
+            .btn04.BackColor = gcolBフリー
+            .btn04.ForeColor = gcolFフリー
+            .BtnSelectAll.BackColor = gcolB新規
+            .BtnSelectAll.ForeColor = gcolF全選択
+            .BtnUnselectAll.BackColor = gcolB変更
+            .BtnUnselectAll.ForeColor = gcolF全解除
+            .BtnTestPrint.BackColor = gcolB印字
+            .BtnTestPrint.ForeColor = gcolF印字
             .BtnSearch.BackColor = System.Drawing.Color.LightGray
             .BtnSearch.ForeColor = System.Drawing.Color.Black
             .BtnPrint.BackColor = System.Drawing.Color.WhiteSmoke

@@ -104,7 +104,7 @@ Public Class frmDR300
         Next
         ' The settings files share the layout's path with "mllay" replaced. For example, X.mllay
         ' pairs with X.DR300Field and X.DR300Media.
-        strFname = Replace(strLayoutPath, "mllay", "DR300Field")
+        strFname = Replace(strLayoutPath, "mllay", C_DR300_FIELD)
         My.Computer.FileSystem.WriteAllText(strFname, strText, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
 
         strText = ""
@@ -125,7 +125,7 @@ Public Class frmDR300
         strText = strText & (txtMedia_12.Text) & vbCrLf
         strText = strText & (txtMedia_13.Text) & vbCrLf
         strText = strText & (txtMedia_14.Text) & vbCrLf
-        strFname = Replace(strLayoutPath, "mllay", "DR300Media")
+        strFname = Replace(strLayoutPath, "mllay", C_DR300_MEDIA)
         My.Computer.FileSystem.WriteAllText(strFname, strText, False)
 
         strMsg = "設定値を保存しました。"
@@ -142,7 +142,7 @@ Public Class frmDR300
         '-------------------------------------------------------------------------
         '項目設定一覧
         '-------------------------------------------------------------------------
-        strFname = Replace(strLayoutPath, "mllay", "DR300Field")
+        strFname = Replace(strLayoutPath, "mllay", C_DR300_FIELD)
         If My.Computer.FileSystem.FileExists(strFname) Then
             Dim strContents As String = My.Computer.FileSystem.ReadAllText(strFname, System.Text.Encoding.GetEncoding("Shift_JIS"))
             Dim astr() As String = Split(strContents, vbCrLf)
@@ -176,7 +176,7 @@ Public Class frmDR300
         '-------------------------------------------------------------------------
         '用紙設定
         '-------------------------------------------------------------------------
-        strFname = Replace(strLayoutPath, "mllay", "DR300Media")
+        strFname = Replace(strLayoutPath, "mllay", C_DR300_MEDIA)
         If My.Computer.FileSystem.FileExists(strFname) Then
             Dim strContents As String = My.Computer.FileSystem.ReadAllText(strFname)
             Dim astr() As String = Split(strContents, vbCrLf)

@@ -52,7 +52,7 @@ Module modH0310MF_Get
             gdtbMAKER.Columns.Add("NM", GetType(String))
         End If
         ' 仕入先
-        If gstrMakerSiire = "仕入先" Then
+        If gstrMakerSiire = C_SIIRE Then
             Dim strSQL As String = ""
             ' Settings 0 and 1 use nvl, and 2 and 3 use COALESCE. Any other setting leaves strSQL
             ' empty.
