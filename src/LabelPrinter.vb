@@ -15,18 +15,18 @@ Public Class LabelPrinter
         <VBFixedString(1)> Public str排出Cut As String  '13	排出Cut
         <VBFixedString(6)> Public str18_23 As String     '14
         Public Sub FixedInit()
-            Me.strSize = Space(3).ToString
-            Me.str基準方向 = Space(1).ToString
-            Me.str移動量 = Space(3).ToString
-            Me.str用紙種類 = Space(1).ToString
-            Me.strセンサ = Space(1).ToString
-            Me.strカット = Space(1).ToString
-            Me.str縦調整方向 = Space(1).ToString
-            Me.str縦調整量 = Space(2).ToString
-            Me.str横調整方向 = Space(1).ToString
-            Me.str横調整量 = Space(2).ToString
-            Me.str排出Cut = Space(1).ToString
-            Me.str18_23 = Space(6).ToString
+            Me.strSize = Space(3)
+            Me.str基準方向 = Space(1)
+            Me.str移動量 = Space(3)
+            Me.str用紙種類 = Space(1)
+            Me.strセンサ = Space(1)
+            Me.strカット = Space(1)
+            Me.str縦調整方向 = Space(1)
+            Me.str縦調整量 = Space(2)
+            Me.str横調整方向 = Space(1)
+            Me.str横調整量 = Space(2)
+            Me.str排出Cut = Space(1)
+            Me.str18_23 = Space(6)
         End Sub
     End Structure
 
@@ -273,7 +273,6 @@ Public Class LabelPrinter
         ' This runs before the Try, so a grid column that SetItemData2 reads outside its On Error
         ' Resume Next throws to the caller instead of returning -1.
         Dim udtItem As clsLabelTag.typeSATO.Item = Me.SetItemData2(Cells)
-        Dim strSend As String
         Dim strSend1 As String = ""
         Dim encIso2022 As System.Text.Encoding = System.Text.Encoding.GetEncoding("iso-2022-jp")
         Dim enc As System.Text.Encoding = System.Text.Encoding.Unicode
@@ -444,8 +443,6 @@ Public Class LabelPrinter
         Dim bytCommand(1) As Byte
         bytCommand(0) = byt1
 
-        SendLine = 0
-
         Try
             gobjSerialPort.Write(bytCommand, 0, 1)
         Catch ex As Exception
@@ -533,7 +530,7 @@ Public Class LabelPrinter
             Case "SIIRE-CODE-ZERONASI"      '仕入先コード　ゼロナシ
                 strReturn = udtItem.intSIIRE.ToString
             Case "HINBAN-CODE"      '品番コード
-                strReturn = udtItem.strHINBAN.ToString
+                strReturn = udtItem.strHINBAN
             Case "変換年月"
                 strReturn = GetConvYYMM(udtItem.intYYYYMMDD)
             Case "COLONO"
@@ -790,7 +787,7 @@ Public Class LabelPrinter
 
         ' Characters 6–7 are the month; 1–12 map to A–L, and anything else gives one space. Month
         ' 3 gives "C".
-        Dim intMONTH As Integer = Val(strDDATE.ToString.Substring(5, 2))
+        Dim intMONTH As Integer = Val(strDDATE.Substring(5, 2))
         Dim strMonth As String = "ABCDEFGHIJKL"
         Dim strReturn As String = " "
 

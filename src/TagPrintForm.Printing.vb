@@ -232,7 +232,6 @@ Partial Public Class TagPrintForm
     Private Function fnc検索ByMasterGet(intMaster As Integer, Optional lblNM As Label = Nothing) As Long
 
         Dim lngRETURN As Long = -1                  '戻り値
-        Dim intpos As Integer
 
         ' gFrmMs_Get is one shared form, so both conditions are reset first; otherwise the filter
         ' from an earlier call would carry over.
@@ -256,8 +255,7 @@ Partial Public Class TagPrintForm
             End If
             .mintInKaisya = gintIni会社           '会社コード
 
-            intpos = .mintInMaster                'マスタによって条件項目をセット
-            Select Case intpos
+            Select Case .mintInMaster           'マスタによって条件項目をセット
                 Case 3              '店舗マスタ
                     .mblnInCond1_Flag = True
                     .mstrInCond1_Name = "店舗:"
@@ -399,7 +397,6 @@ Partial Public Class TagPrintForm
     ''' </summary>
     Public Sub CreateExecute(Optional ByVal blnTestPrint As Boolean = False)
 
-        Dim blnFirst As Boolean = False
         Dim UKinS As Decimal
         Dim BUMON As Integer
         Dim intColpos As Integer                'コレクション参照用
@@ -407,7 +404,7 @@ Partial Public Class TagPrintForm
         Dim strLineData As String = ""              'タグデータ1行
         Dim strWork As String = ""
         Dim bytResult As Integer
-        Dim dblJAN2 As Long                     'JANコード部門＋金額
+        Dim lngJAN2 As Long                     'JANコード部門＋金額
         Dim intCol As Integer
         Dim gyo As Integer
 
@@ -416,9 +413,7 @@ Partial Public Class TagPrintForm
             Exit Sub
         End If
 
-        ' blnFirst is always False here, so the selection check and the confirmation in CheckPrint
-        ' always run.
-        If CheckPrint(blnFirst, blnTestPrint) = False Then  '印刷中止の場合
+        If CheckPrint(False, blnTestPrint) = False Then  '印刷中止の場合
 
             Exit Sub
         End If
@@ -446,13 +441,13 @@ Partial Public Class TagPrintForm
                 ' CInt rounds to the nearest whole number, with ties going to even: 12.5 gives 12
                 ' and 13.5 gives 14.
                 UKinS = CInt(dgvTAG.Rows(intColpos).Cells("UKINS").Value)
-                dblJAN2 = MakeJAN2(BUMON, UKinS)
+                lngJAN2 = MakeJAN2(BUMON, UKinS)
 
                 ' A negative result means the barcode could not be built. It stops the whole run,
                 ' except when gintJan2Hedda is 99; then the negative value is stored in the grid
                 ' and written to the file. Rows appended before a stop stay in the file and keep
                 ' their Complete mark.
-                If dblJAN2 < 0 And gintJan2Hedda <> 99 Then
+                If lngJAN2 < 0 And gintJan2Hedda <> 99 Then
 
                     gyo = intColpos + 1
                     strMessage = gyo.ToString & "行目の２段目バーコードの作成失敗" & vbCrLf &
@@ -462,18 +457,18 @@ Partial Public Class TagPrintForm
                     Exit For
                 End If
 
-                dgvTAG.Rows(intColpos).Cells("CD2").Value = dblJAN2
+                dgvTAG.Rows(intColpos).Cells("CD2").Value = lngJAN2
 
                 ' The second barcode uses UKIN. With gintJan2_UKIN = 1 it comes from the price
                 ' alone; otherwise it is built from the department code and UKIN, the same way as
                 ' the first one.
                 If gintJan2_UKIN = 1 Then
-                    dblJAN2 = MakeJAN2_10(CInt(dgvTAG.Rows(intColpos).Cells("UKIN").Value))
+                    lngJAN2 = MakeJAN2_10(CInt(dgvTAG.Rows(intColpos).Cells("UKIN").Value))
                 Else
-                    dblJAN2 = MakeJAN2(BUMON, CInt(dgvTAG.Rows(intColpos).Cells("UKIN").Value))
+                    lngJAN2 = MakeJAN2(BUMON, CInt(dgvTAG.Rows(intColpos).Cells("UKIN").Value))
                 End If
 
-                If dblJAN2 < 0 And gintJan2Hedda <> 99 Then
+                If lngJAN2 < 0 And gintJan2Hedda <> 99 Then
 
                     gyo = intColpos + 1
                     strMessage = gyo.ToString & "行目の２段目バーコードの作成失敗" & vbCrLf &
@@ -483,7 +478,7 @@ Partial Public Class TagPrintForm
                     Exit For
                 End If
 
-                dgvTAG.Rows(intColpos).Cells("JAN2_UKIN").Value = dblJAN2
+                dgvTAG.Rows(intColpos).Cells("JAN2_UKIN").Value = lngJAN2
 
 
                 strLineData = ""
@@ -828,7 +823,6 @@ Partial Public Class TagPrintForm
 #Region "プリンター一覧取得"
     Private Sub SetPrinterDrivers(ByVal strFindPrinter As String, ByVal cbo As System.Windows.Forms.ComboBox)
 
-        Dim ps As New System.Drawing.Printing.PrinterSettings
         Dim strPrn As String
 
         For Each strPrn In System.Drawing.Printing.PrinterSettings.InstalledPrinters

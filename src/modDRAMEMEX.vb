@@ -589,7 +589,6 @@ Module modDRAMEMEX
         Dim strAns As String
         Dim Cmd As DbCommand
         Dim drwSce As DbDataReader = Nothing
-        Dim ex As Exception
         Dim lngSiire As Long
 
         Cmd = gobjCommDB.mcnnMate.CreateCommand
@@ -669,7 +668,7 @@ Module modDRAMEMEX
                     End If
                 Loop
             End With
-        Catch ex
+        Catch ex As Exception
         End Try
 
         If Not drwSce Is Nothing Then
